@@ -16,7 +16,7 @@ Public Class frmMain
         Dim strSecret As String     '秘密データ
         CheckDate = False           '初期処理
         '秘密データの呼出し
-        strSecret = RegGetValue2(HKEY_CURRENT_USER, "Software\LorroTor\DFS", "UnSecret")
+        strSecret = RegGetValue2(hKeyConstants.HKEY_CURRENT_USER, "Software\LorroTor\DFS", "UnSecret")
         If TextNullConv(strSecret) <> vbNullString Then                     '秘密キー取得
             '取得出来た時の処理 
             If IsDate(PassDateConv(TextNullConv(strSecret))) = True Then    '秘密データは日付化を検証  
@@ -44,10 +44,10 @@ Public Class frmMain
                 md5 = Nothing
             End If
         Else                                                                '秘密キー取得出来無かった時の処理
-            RegSetValue2(HKEY_CURRENT_USER, _
+            RegSetValue2(hKeyConstants.HKEY_CURRENT_USER, _
                         "Software\LorroTor\DFS", _
                         "UnSecret", _
-                        REG_SZ, _
+                        0, _
                         DatePassConv(Format(Now, "yyyy/MM/dd")))
         End If
 

@@ -234,8 +234,8 @@ Public Class frmSplit
             End If
 
             '取り込みファイル名の作成
-            CreateFileName = Left(p_colSUFile(i).SplitFileName, InStrRev(p_colSUFile(i).SplitFileName, "@") - 1)
-            CreateFileName2 = Left(p_colSUFile(i).SplitFileName, InStrRev(p_colSUFile(i).SplitFileName, ".") - 1)
+            CreateFileName = Strings.Left(p_colSUFile(i).SplitFileName, InStrRev(p_colSUFile(i).SplitFileName, "@") - 1)
+            CreateFileName2 = Strings.Left(p_colSUFile(i).SplitFileName, InStrRev(p_colSUFile(i).SplitFileName, ".") - 1)
 
             createdirflg = 0
             If Dir(pDir & "\" & CreateFileName, FileAttribute.Directory) = Nothing Then
