@@ -278,10 +278,10 @@ labelFileErr:
             '「OK」ボタンが押された場合は、選択されたファイルページを取得し、それをカレントファイルとして扱う
             Dim info As New IO.FileInfo(dlg.FileName)
             strFileFullName = dlg.FileName
-            strFileName = Mid(strFileFullName, InStrRev(strFileFullName, "\") + 1)
+            strFileName = info.Name
             dblFileSize = info.Length
             strFileType = GetTypeName(dlg.FileName)
-            strFilePath = Strings.Left(strFileFullName, InStrRev(strFileFullName, "\") - 1)
+            strFilePath = info.DirectoryName
             '同名チェック
             If ListView1.Items.Count > 0 Then
                 If m_intMode = 0 Then
@@ -454,10 +454,10 @@ labelFileErr:
 
             strFileFullName = args(1)
             Dim info As New IO.FileInfo(strFileFullName)
-            strFileName = Mid(strFileFullName, InStrRev(strFileFullName, "\") + 1)
+            strFileName = info.Name
             dblFileSize = info.Length
             strFileType = GetTypeName(strFileFullName)
-            strFilePath = Strings.Left(strFileFullName, InStrRev(strFileFullName, "\") - 1)
+            strFilePath = info.DirectoryName
             '同名チェック
             If StrConv(info.Extension, VbStrConv.Uppercase) <> ".DSU" Then
                 m_intMode = 0
@@ -539,10 +539,10 @@ labelFileErr:
         For Each file As String In files
             strFileFullName = file
             Dim info As New IO.FileInfo(strFileFullName)
-            strFileName = Mid(strFileFullName, InStrRev(strFileFullName, "\") + 1)
+            strFileName = info.Name
             dblFileSize = info.Length
             strFileType = GetTypeName(strFileFullName)
-            strFilePath = Strings.Left(strFileFullName, InStrRev(strFileFullName, "\") - 1)
+            strFilePath = info.DirectoryName
             '同名チェック
             If ListView1.Items.Count > 0 Then
                 If m_intMode = 1 Then

@@ -17,6 +17,8 @@ Public Class StartTests
     ''' <summary>The main form as My.Application makes it, shown so that its Load runs.</summary>
     Friend Shared Function StartMain(ParamArray files() As String) As frmMain
         CommandLine(files)
+        RemoveHandler Application.Idle, AddressOf Global.lorrinor.My.MyApplication.EnableFormsAfterDialog
+        AddHandler Application.Idle, AddressOf Global.lorrinor.My.MyApplication.EnableFormsAfterDialog
         Dim f = Global.lorrinor.My.MyProject.Forms.frmMain
         f.Show()
         Application.DoEvents()
