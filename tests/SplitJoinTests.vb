@@ -1,0 +1,143 @@
+Public Class SplitJoinTests
+    Implements IDisposable
+
+    Private ReadOnly m_dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "lorrinor-split-" & Guid.NewGuid().ToString("N"))
+    Private m_result As String
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(m_dir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        StartTests.CloseMain()
+        IO.Directory.Delete(m_dir, True)
+    End Sub
+
+    ''' <summary>A step that reads the result log and closes it with OK.</summary>
+    Private Function ReadResult() As Action(Of Form)
+        Return Sub(dlg)
+                   m_result = DirectCast(dlg, frmResult).txtResult.Text
+                   DirectCast(dlg, frmResult).cmdOK.PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Function SplitWith(setUp As Action(Of frmSplit)) As Action(Of Form)
+        Return Sub(dlg)
+                   setUp(DirectCast(dlg, frmSplit))
+                   DirectCast(dlg, frmSplit).cmdSplit.PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Function Password(text As String) As Action(Of Form)
+        Return Sub(dlg)
+                   DirectCast(dlg, frmPassword).txtPassword.Text = text
+                   DirectCast(dlg, frmPassword).cmdOK.PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub SplitByCountIntoAFolderThenJoinGivesBackTheSameBytes()
+        Dim big = ListTests.MakeFile(m_dir, "big.bin", 3500000)
+        Dim small = ListTests.MakeFile(m_dir, "b.dat", 700000)
+        Dim outDir = IO.Directory.CreateDirectory(IO.Path.Combine(m_dir, "out")).FullName
+        Dim f = StartTests.StartMain(big)
+        ListTests.Drop(f, small)
+
+        Using New DialogDriver(SplitWith(Sub(s)
+                                             s.optSaveFolder2.PerformClick()
+                                             s.txtFilePath.Text = outDir
+                                             s.optSplitFileCnt.PerformClick()
+                                             s.txtFileCnt.Text = "3"
+                                             s.cmbExpirationDate.SelectedIndex = 1
+                                         End Sub), ReadResult())
+            f.btnSplit.PerformClick()
+        End Using
+        Assert.Equal(0, f.ListView1.Items.Count)
+        Assert.Contains("big.bin ---> 成功", m_result)
+        Assert.Equal({"big@bin.001", "big@bin.002", "big@bin.003", "big@bin.dsu"},
+                     IO.Directory.GetFiles(IO.Path.Combine(outDir, "big")).Select(AddressOf IO.Path.GetFileName).OrderBy(Function(n) n))
+
+        ListTests.Drop(f, IO.Path.Combine(outDir, "big", "big@bin.dsu"), IO.Path.Combine(outDir, "b", "b@dat.dsu"))
+        Using New DialogDriver(ReadResult())
+            f.btnUnion.PerformClick()
+        End Using
+        Assert.Equal(IO.File.ReadAllBytes(big), IO.File.ReadAllBytes(IO.Path.Combine(outDir, "big", "big.bin")))
+        Assert.Equal(IO.File.ReadAllBytes(small), IO.File.ReadAllBytes(IO.Path.Combine(outDir, "b", "b.dat")))
+    End Sub
+
+    <Fact>
+    Public Sub JoinAsksForThePasswordRefusesAWrongOneAndStopsOnCancel()
+        Dim big = ListTests.MakeFile(m_dir, "big.bin", 3500000)
+        Dim f = StartTests.StartMain(big)
+        Using New DialogDriver(SplitWith(Sub(s)
+                                             s.cmbSFileSize.SelectedIndex = 0
+                                             s.chkPassword.Checked = True
+                                             s.txtPassword.Text = "pw123"
+                                         End Sub), ReadResult())
+            f.btnSplit.PerformClick()
+        End Using
+        Assert.Contains("big@bin.004", m_result)
+        Dim dsu = IO.Path.Combine(m_dir, "big", "big@bin.dsu")
+        Dim joined = IO.Path.Combine(m_dir, "big", "big.bin")
+
+        ListTests.Drop(f, dsu)
+        Using driver As New DialogDriver(Password("xx"), DialogDriver.Dismiss, Sub(dlg) DirectCast(dlg, frmPassword).cmdCancel.PerformClick())
+            f.ファイル結合UToolStripMenuItem.PerformClick()
+            Assert.Equal({"パスワード入力", "パスワード入力", "パスワード入力"}, driver.Captions)
+        End Using
+        Assert.False(IO.File.Exists(joined))
+        Assert.Equal(1, f.ListView1.Items.Count)
+
+        Using New DialogDriver(Password("pw123"), ReadResult())
+            f.btnUnion.PerformClick()
+        End Using
+        Assert.Equal(IO.File.ReadAllBytes(big), IO.File.ReadAllBytes(joined))
+    End Sub
+
+    <Fact>
+    Public Sub ExpiredDsuIsRefused()
+        Dim f = StartTests.StartMain(ListTests.MakeFile(m_dir, "a.bin", 100000))
+        Using New DialogDriver(SplitWith(Sub(s) s.cmbExpirationDate.SelectedIndex = 1), ReadResult())
+            f.btnSplit.PerformClick()
+        End Using
+        Dim dsu = IO.Path.Combine(m_dir, "a", "a@bin.dsu")
+        Dim header = IO.File.ReadAllLines(dsu)
+        header(7) = EncryptString(Format(Now.Date.AddDays(-1), "yyyy/MM/dd"), "lorrinor")
+        IO.File.WriteAllLines(dsu, header)
+
+        ListTests.Drop(f, dsu)
+        Using New DialogDriver(ReadResult())
+            f.btnUnion.PerformClick()
+        End Using
+        Assert.Contains("失敗", m_result)
+        Assert.Contains("有効期限が過ぎていますので結合出来ません", m_result)
+        Assert.False(IO.File.Exists(IO.Path.Combine(m_dir, "a", "a.bin")))
+    End Sub
+
+    <Fact>
+    Public Sub SplitRefusesBadInputAndReportsATooSmallPart()
+        Dim f = StartTests.StartMain(ListTests.MakeFile(m_dir, "s.txt", 10000))
+        Using driver As New DialogDriver(
+                SplitWith(Sub(s)
+                              s.optSaveFolder2.PerformClick()
+                              s.txtFilePath.Text = IO.Path.Combine(m_dir, "nope")
+                          End Sub), DialogDriver.Dismiss,
+                SplitWith(Sub(s)
+                              s.optSaveFolder1.PerformClick()
+                              s.optSplitFileCnt.PerformClick()
+                              s.txtFileCnt.Text = "1"
+                          End Sub), DialogDriver.Dismiss,
+                SplitWith(Sub(s)
+                              s.txtFileCnt.Text = "3"
+                              s.chkPassword.Checked = True
+                          End Sub), DialogDriver.Dismiss,
+                SplitWith(Sub(s) s.txtPassword.Text = "pw"), ReadResult())
+            f.btnSplit.PerformClick()
+            Assert.Equal(8, driver.Captions.Count)
+        End Using
+        Assert.Contains("s.txt ---> 失敗", m_result)
+        Assert.Contains("分割サイズが 32000 未満です。", m_result)
+        Assert.False(IO.Directory.Exists(IO.Path.Combine(m_dir, "s")))
+    End Sub
+
+End Class
