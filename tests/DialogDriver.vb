@@ -22,6 +22,19 @@ Friend Class DialogDriver
     ''' <summary>A step that only closes the dialog, as its OK or its close box does.</summary>
     Public Shared ReadOnly Dismiss As Action(Of Form) = Sub(f) f.Close()
 
+    ''' <summary>A step for a dialog of type T.</summary>
+    Public Shared Function Act(Of T As Form)(action As Action(Of T)) As Action(Of Form)
+        Return Sub(dlg) action(DirectCast(dlg, T))
+    End Function
+
+    ''' <summary>A step that types the text into the dialog's box and presses its button.</summary>
+    Public Shared Function Answer(Of T As Form)(text As String, box As Func(Of T, TextBox), button As Func(Of T, Button)) As Action(Of Form)
+        Return Act(Of T)(Sub(dlg)
+                             box(dlg).Text = text
+                             button(dlg).PerformClick()
+                         End Sub)
+    End Function
+
     Private Sub m_timer_Tick(sender As Object, e As EventArgs) Handles m_timer.Tick
         Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If top Is Nothing Then Return
@@ -39,5 +52,21 @@ Friend Class DialogDriver
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_timer.Dispose()
+    End Sub
+End Class
+
+''' <summary>A test with a folder of its own; the main form is closed after it.</summary>
+Public MustInherit Class FolderTest
+    Implements IDisposable
+
+    Protected ReadOnly m_dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "lorrinor-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(m_dir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        StartTests.CloseMain()
+        IO.Directory.Delete(m_dir, True)
     End Sub
 End Class

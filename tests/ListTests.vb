@@ -1,16 +1,5 @@
 Public Class ListTests
-    Implements IDisposable
-
-    Private ReadOnly m_dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "lorrinor-list-" & Guid.NewGuid().ToString("N"))
-
-    Public Sub New()
-        IO.Directory.CreateDirectory(m_dir)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        StartTests.CloseMain()
-        IO.Directory.Delete(m_dir, True)
-    End Sub
+    Inherits FolderTest
 
     ''' <summary>Makes a file of the given size in the test folder and gives its path.</summary>
     Friend Shared Function MakeFile(dir As String, name As String, size As Integer) As String
@@ -99,10 +88,7 @@ Public Class ListTests
     End Sub
 
     Private Shared Function RenameTo(name As String) As Action(Of Form)
-        Return Sub(dlg)
-                   DirectCast(dlg, frmReName).txtFileName.Text = name
-                   DirectCast(dlg, frmReName).cmdReName.PerformClick()
-               End Sub
+        Return DialogDriver.Answer(Of frmReName)(name, Function(r) r.txtFileName, Function(r) r.cmdReName)
     End Function
 
     <Fact>

@@ -1,38 +1,21 @@
 Public Class SplitJoinTests
-    Implements IDisposable
+    Inherits FolderTest
 
-    Private ReadOnly m_dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "lorrinor-split-" & Guid.NewGuid().ToString("N"))
     Private m_result As String
-
-    Public Sub New()
-        IO.Directory.CreateDirectory(m_dir)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        StartTests.CloseMain()
-        IO.Directory.Delete(m_dir, True)
-    End Sub
 
     ''' <summary>A step that reads the result log and closes it with OK.</summary>
     Private Function ReadResult() As Action(Of Form)
-        Return Sub(dlg)
-                   m_result = DirectCast(dlg, frmResult).txtResult.Text
-                   DirectCast(dlg, frmResult).cmdOK.PerformClick()
-               End Sub
+        Return DialogDriver.Act(Of frmResult)(Sub(r)
+                                                  m_result = r.txtResult.Text
+                                                  r.cmdOK.PerformClick()
+                                              End Sub)
     End Function
 
     Private Shared Function SplitWith(setUp As Action(Of frmSplit)) As Action(Of Form)
-        Return Sub(dlg)
-                   setUp(DirectCast(dlg, frmSplit))
-                   DirectCast(dlg, frmSplit).cmdSplit.PerformClick()
-               End Sub
-    End Function
-
-    Private Shared Function Password(text As String) As Action(Of Form)
-        Return Sub(dlg)
-                   DirectCast(dlg, frmPassword).txtPassword.Text = text
-                   DirectCast(dlg, frmPassword).cmdOK.PerformClick()
-               End Sub
+        Return DialogDriver.Act(Of frmSplit)(Sub(s)
+                                                 setUp(s)
+                                                 s.cmdSplit.PerformClick()
+                                             End Sub)
     End Function
 
     <Fact>
@@ -81,14 +64,14 @@ Public Class SplitJoinTests
         Dim joined = IO.Path.Combine(m_dir, "big", "big.bin")
 
         ListTests.Drop(f, dsu)
-        Using driver As New DialogDriver(Password("xx"), DialogDriver.Dismiss, Sub(dlg) DirectCast(dlg, frmPassword).cmdCancel.PerformClick())
+        Using driver As New DialogDriver(DialogDriver.Answer(Of frmPassword)("xx", Function(p) p.txtPassword, Function(p) p.cmdOK), DialogDriver.Dismiss, DialogDriver.Act(Of frmPassword)(Sub(p) p.cmdCancel.PerformClick()))
             f.ファイル結合UToolStripMenuItem.PerformClick()
             Assert.Equal({"パスワード入力", "パスワード入力", "パスワード入力"}, driver.Captions)
         End Using
         Assert.False(IO.File.Exists(joined))
         Assert.Equal(1, f.ListView1.Items.Count)
 
-        Using New DialogDriver(Password("pw123"), ReadResult())
+        Using New DialogDriver(DialogDriver.Answer(Of frmPassword)("pw123", Function(p) p.txtPassword, Function(p) p.cmdOK), ReadResult())
             f.btnUnion.PerformClick()
         End Using
         Assert.Equal(IO.File.ReadAllBytes(big), IO.File.ReadAllBytes(joined))
