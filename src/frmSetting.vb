@@ -56,7 +56,7 @@ Public Class frmSetting
         '保存先が存在
         If TextNullConv(Me.txtFilePath.Text) <> Nothing Then
             ' A blank path skips this check and is saved as entered.
-            If Dir(Me.txtFilePath.Text) = Nothing Then
+            If Dir(Me.txtFilePath.Text, FileAttribute.Directory) = Nothing Then
                 MessageBox.Show("保存先が不正です", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Me.txtFilePath.Focus()
                 Exit Sub
@@ -73,9 +73,6 @@ Public Class frmSetting
             End If
         End If
 
-        '設定書き込み
-        WriteFile()
-
         p_strSavePath = TextNullConv(Me.txtFilePath.Text)
         p_intSplitFileSize = Me.cmbSFileSize.SelectedIndex
         p_intSplitFileCnt = Convert.ToInt32(TextNumConv(Me.txtFileCnt.Text))
@@ -86,6 +83,9 @@ Public Class frmSetting
         Else
             p_intPasswordFlg = 0
         End If
+
+        '設定書き込み
+        WriteFile()
 
 
         MessageBox.Show("設定しました", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -65,7 +65,7 @@ Public MustInherit Class FolderTest
         IO.Directory.CreateDirectory(m_dir)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
         StartTests.CloseMain()
         IO.Directory.Delete(m_dir, True)
     End Sub
