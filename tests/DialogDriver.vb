@@ -27,12 +27,17 @@ Friend Class DialogDriver
         Return Sub(dlg) action(DirectCast(dlg, T))
     End Function
 
-    ''' <summary>A step that types the text into the dialog's box and presses its button.</summary>
-    Public Shared Function Answer(Of T As Form)(text As String, box As Func(Of T, TextBox), button As Func(Of T, Button)) As Action(Of Form)
+    ''' <summary>A step that sets the dialog up and presses its button.</summary>
+    Public Shared Function Press(Of T As Form)(setUp As Action(Of T), button As Func(Of T, Button)) As Action(Of Form)
         Return Act(Of T)(Sub(dlg)
-                             box(dlg).Text = text
+                             setUp(dlg)
                              button(dlg).PerformClick()
                          End Sub)
+    End Function
+
+    ''' <summary>A step that types the text into the dialog's box and presses its button.</summary>
+    Public Shared Function Answer(Of T As Form)(text As String, box As Func(Of T, TextBox), button As Func(Of T, Button)) As Action(Of Form)
+        Return Press(Of T)(Sub(dlg) box(dlg).Text = text, button)
     End Function
 
     Private Sub m_timer_Tick(sender As Object, e As EventArgs) Handles m_timer.Tick

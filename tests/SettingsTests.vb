@@ -7,10 +7,7 @@ Public Class SettingsTests
     End Sub
 
     Private Shared Function SaveWith(setUp As Action(Of frmSetting)) As Action(Of Form)
-        Return DialogDriver.Act(Of frmSetting)(Sub(s)
-                                                   setUp(s)
-                                                   s.cmdSetting.PerformClick()
-                                               End Sub)
+        Return DialogDriver.Press(setUp, Function(s) s.cmdSetting)
     End Function
 
     <Fact>

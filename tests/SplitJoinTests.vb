@@ -12,10 +12,7 @@ Public Class SplitJoinTests
     End Function
 
     Private Shared Function SplitWith(setUp As Action(Of frmSplit)) As Action(Of Form)
-        Return DialogDriver.Act(Of frmSplit)(Sub(s)
-                                                 setUp(s)
-                                                 s.cmdSplit.PerformClick()
-                                             End Sub)
+        Return DialogDriver.Press(setUp, Function(s) s.cmdSplit)
     End Function
 
     <Fact>
