@@ -700,7 +700,7 @@ labelFileErr:
         Dim hWnd As Integer
 
         hWnd = GetDesktopWindow()
-        ret = ShellExecute(hWnd, "open", "http://www.filetools.example/shop/", vbNullString, "", 5)
+        ret = ShellExecute(hWnd, "open", "http://www.filetools.example/shop/", "", "", 5)
 
     End Sub
 

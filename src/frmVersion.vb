@@ -5,7 +5,12 @@ Public Class frmVersion
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Me.LinkLabel1.LinkVisited = True
-        System.Diagnostics.Process.Start("http://www.vendor-site.example/")
+        Try
+            System.Diagnostics.Process.Start("http://www.vendor-site.example/")
+        Catch ex As System.ComponentModel.Win32Exception
+            'Mono はURLをブラウザに渡さないので、xdg-open に渡す
+            System.Diagnostics.Process.Start("xdg-open", "http://www.vendor-site.example/")
+        End Try
     End Sub
 
     Private Sub frmVersion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
