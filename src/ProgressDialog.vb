@@ -4,8 +4,6 @@ Public Class ProgressDialog
     '分割・結合の進捗を表示する画面
     Private m_lblMessage As New Label
     Private m_pgbProgress As New ProgressBar
-    Private m_lngMinimum As Long
-    Private m_lngMaximum As Long
     Private m_lngValue As Long
 
     Public Sub New()
@@ -40,23 +38,8 @@ Public Class ProgressDialog
         End Set
     End Property
 
-    Public Property Minimum() As Long
-        Get
-            Return m_lngMinimum
-        End Get
-        Set(ByVal value As Long)
-            m_lngMinimum = value
-        End Set
-    End Property
-
-    Public Property Maximum() As Long
-        Get
-            Return m_lngMaximum
-        End Get
-        Set(ByVal value As Long)
-            m_lngMaximum = value
-        End Set
-    End Property
+    Public Property Minimum As Long
+    Public Property Maximum As Long
 
     Public Property Value() As Long
         Get
@@ -65,8 +48,8 @@ Public Class ProgressDialog
         Set(ByVal value As Long)
             m_lngValue = value
             '表示は0～1000の割合で行う
-            If m_lngMaximum > m_lngMinimum Then
-                m_pgbProgress.Value = CInt(Math.Min(1000, Math.Max(0, (value - m_lngMinimum) * 1000 \ (m_lngMaximum - m_lngMinimum))))
+            If Maximum > Minimum Then
+                m_pgbProgress.Value = CInt(Math.Min(1000, Math.Max(0, (value - Minimum) * 1000 \ (Maximum - Minimum))))
             End If
             Me.Refresh()
         End Set
