@@ -23,7 +23,7 @@ Public Class HelpVersionTests
 
     <Fact>
     Public Sub ShopPageIsHandedToTheShell()
-        StartTests.StartMain().ToolStripMenuItem5.PerformClick()
+        Assert.Contains("ShellExecuteA: open http://www.filetools.example/shop/", TrialTests.RunProgram("alt+h w alt+f x"))
     End Sub
 
     <Fact>

@@ -55,10 +55,17 @@ Public Class TrialTests
 
     <Fact>
     Public Sub ExitFromTheFileMenuEndsTheProgram()
+        RunProgram("alt+f x")
+    End Sub
+
+    ''' <summary>Starts the program as its own process, types the keys into its main window, checks that they
+    ''' ended it, and returns what it wrote on standard error.</summary>
+    Friend Shared Function RunProgram(keys As String) As String
         Const MAIN As String = "search --onlyvisible --name ""lorrinor -"""
         Dim before = XDoTool(MAIN).Split(CChar(vbLf))
-        Dim info As New ProcessStartInfo("mono", """" & GetAppPath() & "/lorrinor.exe""") With {.UseShellExecute = False}
+        Dim info As New ProcessStartInfo("mono", """" & GetAppPath() & "/lorrinor.exe""") With {.UseShellExecute = False, .RedirectStandardError = True}
         Using program = Process.Start(info)
+            Dim errors = program.StandardError.ReadToEndAsync()
             Try
                 Dim window As String = Nothing
                 For i = 1 To 60
@@ -67,14 +74,15 @@ Public Class TrialTests
                     Threading.Thread.Sleep(500)
                 Next
                 Threading.Thread.Sleep(1000)
-                XDoTool("key --window " & window & " --delay 300 alt+f x")
+                XDoTool("key --window " & window & " --delay 300 " & keys)
                 Assert.True(program.WaitForExit(30000))
                 Assert.Equal(0, program.ExitCode)
+                Return errors.Result
             Finally
                 If Not program.HasExited Then program.Kill()
             End Try
         End Using
-    End Sub
+    End Function
 
     Private Shared Function XDoTool(args As String) As String
         Dim info As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
