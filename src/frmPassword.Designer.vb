@@ -42,6 +42,7 @@ Partial Class frmPassword
         Me.txtPassword.ImeMode = System.Windows.Forms.ImeMode.Disable
         Me.txtPassword.Location = New System.Drawing.Point(102, 12)
         Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(164, 22)
         Me.txtPassword.TabIndex = 0
         '

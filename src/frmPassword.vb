@@ -5,7 +5,7 @@ Public Class frmPassword
 
     ''' <summary>
     ''' Shows the dialog modally and returns 0 when the typed password matched, or 1 when the user
-    ''' cancelled.
+    ''' cancelled or closed it.
     ''' </summary>
     Public Function Init(ByVal strPass As String) As Integer
 
@@ -23,7 +23,7 @@ Public Class frmPassword
 
     Private Sub frmPassword_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TopMost = True
-        m_intSFlg = 0
+        m_intSFlg = 1
         Me.TopMost = False
     End Sub
 

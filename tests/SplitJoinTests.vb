@@ -61,12 +61,23 @@ Public Class SplitJoinTests
         Dim joined = IO.Path.Combine(m_dir, "big", "big.bin")
 
         ListTests.Drop(f, dsu)
-        Using driver As New DialogDriver(DialogDriver.Answer(Of frmPassword)("xx", Function(p) p.txtPassword, Function(p) p.cmdOK), DialogDriver.Dismiss, DialogDriver.Act(Of frmPassword)(Sub(p) p.cmdCancel.PerformClick()))
+        Dim mask As Char
+        Using driver As New DialogDriver(DialogDriver.Press(Of frmPassword)(Sub(p)
+                                                                               mask = p.txtPassword.PasswordChar
+                                                                               p.txtPassword.Text = "xx"
+                                                                           End Sub, Function(p) p.cmdOK), DialogDriver.Dismiss, DialogDriver.Act(Of frmPassword)(Sub(p) p.cmdCancel.PerformClick()))
             f.ファイル結合UToolStripMenuItem.PerformClick()
             Assert.Equal({"パスワード入力", "パスワード入力", "パスワード入力"}, driver.Captions)
         End Using
+        Assert.Equal("*"c, mask)
         Assert.False(IO.File.Exists(joined))
         Assert.Equal(1, f.ListView1.Items.Count)
+
+        'closing the dialog, as its window's close does, stops too
+        Using New DialogDriver(DialogDriver.Dismiss)
+            f.btnUnion.PerformClick()
+        End Using
+        Assert.False(IO.File.Exists(joined))
 
         Using New DialogDriver(DialogDriver.Answer(Of frmPassword)("pw123", Function(p) p.txtPassword, Function(p) p.cmdOK), ReadResult())
             f.btnUnion.PerformClick()
