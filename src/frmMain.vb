@@ -289,6 +289,9 @@ labelFileErr:
                         MessageBox.Show("結合ファイルが追加されている場合は、分割は出来ません", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
+                ElseIf StrConv(info.Extension, VbStrConv.Uppercase) <> ".DSU" Then
+                    MessageBox.Show("結合ファイルが追加されている場合は、分割は出来ません", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Exit Sub
                 End If
             End If
             If StrConv(info.Extension, VbStrConv.Uppercase) <> ".DSU" Then
@@ -313,9 +316,9 @@ labelFileErr:
             ListView1.Items.Add(strFileName)
             If m_intMode = 0 Then
                 ListView1.Items(ListView1.Items.Count - 1).SubItems.Add( _
-                        Strings.Left(strFileName, InStrRev(strFileName, ".") - 1) & _
+                        IO.Path.GetFileNameWithoutExtension(strFileName) & _
                         "@" & _
-                        Mid(strFileName, InStrRev(strFileName, ".") + 1) & _
+                        Mid(info.Extension, 2) & _
                         ".dsu")
             Else
                 Dim strCach As String
@@ -477,9 +480,9 @@ labelFileErr:
                 ListView1.Items.Add(strFileName)
                 If m_intMode = 0 Then
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add( _
-                            Strings.Left(strFileName, InStrRev(strFileName, ".") - 1) & _
+                            IO.Path.GetFileNameWithoutExtension(strFileName) & _
                             "@" & _
-                            Mid(strFileName, InStrRev(strFileName, ".") + 1) & _
+                            Mid(info.Extension, 2) & _
                             ".dsu")
                 Else
                     Dim strCach As String
@@ -575,9 +578,9 @@ labelFileErr:
                 ListView1.Items.Add(strFileName)
                 If m_intMode = 0 Then
                     ListView1.Items(ListView1.Items.Count - 1).SubItems.Add( _
-                            Strings.Left(strFileName, InStrRev(strFileName, ".") - 1) & _
+                            IO.Path.GetFileNameWithoutExtension(strFileName) & _
                             "@" & _
-                            Mid(strFileName, InStrRev(strFileName, ".") + 1) & _
+                            Mid(info.Extension, 2) & _
                             ".dsu")
                 Else
                     Dim strCach As String

@@ -10,8 +10,8 @@ Public Class frmReName
             m_strFileName = Strings.Left(strFileName, InStrRev(strFileName, "@") - 1)
             m_strFileType = Mid(strFileName, InStrRev(strFileName, "@"))
         Else
-            m_strFileName = Strings.Left(strFileName, InStrRev(strFileName, ".") - 1)
-            m_strFileType = Mid(strFileName, InStrRev(strFileName, "."))
+            m_strFileName = IO.Path.GetFileNameWithoutExtension(strFileName)
+            m_strFileType = IO.Path.GetExtension(strFileName)
         End If
 
         Me.ShowDialog()

@@ -40,6 +40,14 @@ Friend Class DialogDriver
         Return Press(Of T)(Sub(dlg) box(dlg).Text = text, button)
     End Function
 
+    ''' <summary>A step that types the path into the open dialog's file name box and presses Open.</summary>
+    Public Shared Function OpenFile(path As String) As Action(Of Form)
+        Return Sub(dlg)
+                   dlg.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = path
+                   dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+               End Sub
+    End Function
+
     Private Sub m_timer_Tick(sender As Object, e As EventArgs) Handles m_timer.Tick
         Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If top Is Nothing Then Return

@@ -26,11 +26,15 @@ Public Class ListTests
         Dim a = MakeFile(m_dir, "a.txt", 6)
         Dim f = StartTests.StartMain(a)
         Drop(f, MakeFile(m_dir, "big.bin", 3500000), MakeFile(m_dir, "b.dat", 1234))
+        Using New DialogDriver(DialogDriver.OpenFile(MakeFile(m_dir, "README", 6)))
+            f.btnFileOpen.PerformClick()
+        End Using
 
         Assert.Equal({"a.txt", "a@txt.dsu", "6", "TXT ファイル", m_dir}, Row(f, 0))
         Assert.Equal({"big.bin", "big@bin.dsu", "3,500,000", "BIN ファイル", m_dir}, Row(f, 1))
         Assert.Equal("b@dat.dsu", Row(f, 2)(1))
-        Assert.Equal("3file(s) , 3,501,240bytes", f.toolFileCnt.Text)
+        Assert.Equal("README@.dsu", Row(f, 3)(1))
+        Assert.Equal("4file(s) , 3,501,246bytes", f.toolFileCnt.Text)
         Assert.Equal("lorrinor -分割モード-", f.Text)
     End Sub
 
@@ -55,9 +59,10 @@ Public Class ListTests
 
         f.btnClear.PerformClick()
         Drop(f, IO.Path.Combine(m_dir, "a@txt.dsu"))
-        Using driver As New DialogDriver(DialogDriver.Dismiss)
+        Using driver As New DialogDriver(DialogDriver.Dismiss, DialogDriver.OpenFile(IO.Path.Combine(m_dir, "a.txt")), DialogDriver.Dismiss)
             Drop(f, IO.Path.Combine(m_dir, "a.txt"))
-            Assert.Equal(1, driver.Captions.Count)
+            f.開くOToolStripMenuItem.PerformClick()
+            Assert.Equal(3, driver.Captions.Count)
         End Using
         Assert.Equal({"a@txt.dsu"}, f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
     End Sub
