@@ -139,18 +139,21 @@ Err_Renamed:
             fFileNumber = FreeFile()
 
             FileOpen(fFileNumber, ListView1.Items(Cnt).SubItems(4).Text & "\" & ListView1.Items(Cnt).Text, OpenMode.Input)
-            strinFileName = DecryptString(LineInput(fFileNumber), "lorrinor")      '元ファイル名
-            sSaveName = DecryptString(LineInput(fFileNumber), "lorrinor")          '保存名
-            subinFileName = DecryptString(LineInput(fFileNumber), "lorrinor")      '分割ファイル名
-            dblTorokuKey = CDec(DecryptString(LineInput(fFileNumber), "lorrinor")) '登録キー
-            intKoshinKey = CDec(DecryptString(LineInput(fFileNumber), "lorrinor")) '更新キー
-            strPassword = DecryptString(LineInput(fFileNumber), "lorrinor")        'パスワード
-            intExpFlag = CInt(DecryptString(LineInput(fFileNumber), "lorrinor"))   '有効期限フラグ
-            strExp = DecryptString(LineInput(fFileNumber), "lorrinor")             '有効期限
-            intPassFlag = CInt(DecryptString(LineInput(fFileNumber), "lorrinor"))  'パスワードフラグ
-            strSaveName = DecryptString(LineInput(fFileNumber), "lorrinor")        '保存時のファイル名
-            strPasswordChk = DecryptString(LineInput(fFileNumber), "lorrinor")     '検証用パスワード
-            FileClose(fFileNumber)
+            Try
+                strinFileName = DecryptString(LineInput(fFileNumber), "lorrinor")      '元ファイル名
+                sSaveName = DecryptString(LineInput(fFileNumber), "lorrinor")          '保存名
+                subinFileName = DecryptString(LineInput(fFileNumber), "lorrinor")      '分割ファイル名
+                dblTorokuKey = CDec(DecryptString(LineInput(fFileNumber), "lorrinor")) '登録キー
+                intKoshinKey = CDec(DecryptString(LineInput(fFileNumber), "lorrinor")) '更新キー
+                strPassword = DecryptString(LineInput(fFileNumber), "lorrinor")        'パスワード
+                intExpFlag = CInt(DecryptString(LineInput(fFileNumber), "lorrinor"))   '有効期限フラグ
+                strExp = DecryptString(LineInput(fFileNumber), "lorrinor")             '有効期限
+                intPassFlag = CInt(DecryptString(LineInput(fFileNumber), "lorrinor"))  'パスワードフラグ
+                strSaveName = DecryptString(LineInput(fFileNumber), "lorrinor")        '保存時のファイル名
+                strPasswordChk = DecryptString(LineInput(fFileNumber), "lorrinor")     '検証用パスワード
+            Finally
+                FileClose(fFileNumber)
+            End Try
 
             strSavePass = Strings.Left(ListView1.Items(Cnt).Text, InStrRev(ListView1.Items(Cnt).Text, ".") - 1)
             strSavePass = ListView1.Items(Cnt).SubItems(4).Text & "\" & strSavePass & ".001"

@@ -249,7 +249,7 @@ Public Class frmSplit
                 intFile = FreeFile()
                 FileOpen(intFile, pDir & "\" & CreateFileName & "\" & p_colSUFile(i).SplitFileName, OpenMode.Output, OpenAccess.Write)
                 Print(intFile, EncryptString(Format(Now.Date, "yyyy/MM/dd"), "lorrinor") & vbCrLf)
-                Print(intFile, EncryptString(Format(Now, "hh:mm"), "lorrinor") & vbCrLf)
+                Print(intFile, EncryptString(Format(Now, "HH:mm"), "lorrinor") & vbCrLf)
                 Print(intFile, EncryptString(procDummyCD(), "lorrinor") & vbCrLf)
                 Print(intFile, EncryptString(lngSplitFileCnt, "lorrinor") & vbCrLf)
                 Print(intFile, EncryptString(p_colSUFile(i).FileSize.ToString, "lorrinor") & vbCrLf)
@@ -267,7 +267,7 @@ Public Class frmSplit
                 intFile = FreeFile()
                 FileOpen(intFile, pDir & "\" & CreateFileName & "\" & p_colSUFile(i).SplitFileName, OpenMode.Output, OpenAccess.Write)
                 Print(intFile, EncryptString(Format(Now.Date, "yyyy/MM/dd"), "lorrinor") & vbCrLf)
-                Print(intFile, EncryptString(Format(Now, "hh:mm"), "lorrinor") & vbCrLf)
+                Print(intFile, EncryptString(Format(Now, "HH:mm"), "lorrinor") & vbCrLf)
                 Print(intFile, EncryptString(procDummyCD(), "lorrinor") & vbCrLf)
                 Print(intFile, EncryptString(lngSplitFileCnt, "lorrinor") & vbCrLf)
                 Print(intFile, EncryptString(p_colSUFile(i).FileSize.ToString, "lorrinor") & vbCrLf)
@@ -293,7 +293,7 @@ Public Class frmSplit
                 p_colSUFile(i).ErrDescription = Msg
 
                 If createdirflg = 1 Then
-                    Kill(pDir & "\" & CreateFileName & "\" & p_colSUFile(i).SplitFileName)
+                    Kill(pDir & "\" & CreateFileName & "\*")
                     RmDir(pDir & "\" & CreateFileName)
                 End If
             Else

@@ -252,6 +252,7 @@ Module modCommon
 
         wkoutsize = InStrRev(outfnm, ".")
         If wkoutsize = 0 Then
+            FileClose(retno)
             Return rtn
         End If
 
@@ -295,17 +296,24 @@ Module modCommon
                 outno = OpenMltFile(retfnm, retsize, False, strErr)
                 If outno = 0 Then
                     FileClose(retno)
+                    pDialog.Close()
                     Return rtn
                 End If
                 cntsize = 0
             End If
 
             FilePut(outno, wkbuf)
+            If Err.Number <> 0 Then Exit Do
             cntsize = cntsize + wkoutsize
             wkinsize = wkinsize - wkoutsize
         Loop
         FileClose(outno)
         FileClose(retno)
+        If Err.Number <> 0 Then
+            strErr = Err.Description
+            pDialog.Close()
+            Return rtn
+        End If
         On Error GoTo 0
         pDialog.Close()
         rtn = True
@@ -346,7 +354,7 @@ Module modCommon
         FileClose(retno)
         On Error Resume Next
         outno = FreeFile()
-
+        IO.File.Delete(outfnm)
         FileOpen(outno, outfnm, OpenMode.Binary, , , 32000)
         If Err.Number <> 0 Then
             FileClose(retno)
@@ -363,6 +371,11 @@ Module modCommon
 
         For sucnt = 1 To intFileCnt
             retno = OpenMltFile(retfnm, sucnt, True, strErr)
+            If retno = 0 Then
+                FileClose(outno)
+                pDialog.Close()
+                Return rtn
+            End If
             pDialog.Value = sucnt
             pDialog.Message = Left(infnm, InStrRev(infnm, ".")) & Right("000" & CStr(sucnt), 3) & "を処理中..."
 
@@ -383,10 +396,16 @@ Module modCommon
                 wkinsize = wkinsize - wkoutsize
             Loop
             FileClose(retno)
+            If Err.Number <> 0 Then Exit For
         Next
 
         FileClose(outno)
         FileClose(retno)
+        If Err.Number <> 0 Then
+            strErr = Err.Description
+            pDialog.Close()
+            Return rtn
+        End If
         On Error GoTo 0
 
         pDialog.Close()
@@ -422,6 +441,8 @@ Module modCommon
                 Return OpenMltFile
             End If
             FileClose(fno)
+        Else
+            IO.File.Delete(fnm)
         End If
 
         fno = FreeFile()

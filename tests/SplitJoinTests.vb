@@ -15,6 +15,17 @@ Public Class SplitJoinTests
         Return DialogDriver.Press(setUp, Function(s) s.cmdSplit)
     End Function
 
+    ''' <summary>Splits the listed files beside them into count parts, with the expiry at that index of its list.</summary>
+    Private Sub SplitInto(f As frmMain, count As String, Optional expiry As Integer = 0)
+        Using New DialogDriver(SplitWith(Sub(s)
+                                             s.optSplitFileCnt.PerformClick()
+                                             s.txtFileCnt.Text = count
+                                             s.cmbExpirationDate.SelectedIndex = expiry
+                                         End Sub), ReadResult())
+            f.btnSplit.PerformClick()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SplitByCountIntoAFolderThenJoinGivesBackTheSameBytes()
         Dim big = ListTests.MakeFile(m_dir, "big.bin", 3500000)
@@ -86,23 +97,49 @@ Public Class SplitJoinTests
     End Sub
 
     <Fact>
-    Public Sub ExpiredDsuIsRefused()
+    Public Sub AnExpiredDsuAndAMissingPartAreRefused()
         Dim f = StartTests.StartMain(ListTests.MakeFile(m_dir, "a.bin", 100000))
-        Using New DialogDriver(SplitWith(Sub(s) s.cmbExpirationDate.SelectedIndex = 1), ReadResult())
-            f.btnSplit.PerformClick()
-        End Using
+        ListTests.Drop(f, ListTests.MakeFile(m_dir, "b.bin", 100000))
+        SplitInto(f, "2", 1)
         Dim dsu = IO.Path.Combine(m_dir, "a", "a@bin.dsu")
         Dim header = IO.File.ReadAllLines(dsu)
         header(7) = EncryptString(Format(Now.Date.AddDays(-1), "yyyy/MM/dd"), "lorrinor")
         IO.File.WriteAllLines(dsu, header)
+        IO.File.Delete(IO.Path.Combine(m_dir, "b", "b@bin.002"))
 
-        ListTests.Drop(f, dsu)
+        ListTests.Drop(f, dsu, IO.Path.Combine(m_dir, "b", "b@bin.dsu"))
         Using New DialogDriver(ReadResult())
             f.btnUnion.PerformClick()
         End Using
-        Assert.Contains("失敗", m_result)
+        Assert.Contains("a@bin.dsu ---> 失敗", m_result)
         Assert.Contains("有効期限が過ぎていますので結合出来ません", m_result)
         Assert.False(IO.File.Exists(IO.Path.Combine(m_dir, "a", "a.bin")))
+        Assert.Contains("b@bin.dsu ---> 失敗", m_result)
+        Assert.Contains("b@bin.002", m_result)
+    End Sub
+
+    <Fact>
+    Public Sub SplittingAndJoiningAgainReplaceTheOlderFiles()
+        Dim file = IO.Path.Combine(m_dir, "r.bin")
+        Dim f = StartTests.StartMain()
+        For Each size In {3000000, 1000000}
+            ListTests.Drop(f, ListTests.MakeFile(m_dir, "r.bin", size))
+            SplitInto(f, "2")
+            ListTests.Drop(f, IO.Path.Combine(m_dir, "r", "r@bin.dsu"))
+            Using New DialogDriver(ReadResult())
+                f.btnUnion.PerformClick()
+            End Using
+        Next
+        Assert.Equal(IO.File.ReadAllBytes(file), IO.File.ReadAllBytes(IO.Path.Combine(m_dir, "r", "r.bin")))
+    End Sub
+
+    <Fact>
+    Public Sub ASplitPastPart999FailsAndLeavesNoFolder()
+        Dim f = StartTests.StartMain(ListTests.MakeFile(m_dir, "h.bin", 32000001))
+        SplitInto(f, "1000")
+        Assert.Contains("h.bin ---> 失敗", m_result)
+        Assert.Contains("分割ファイルが 999 を越えました。", m_result)
+        Assert.False(IO.Directory.Exists(IO.Path.Combine(m_dir, "h")))
     End Sub
 
     <Fact>
