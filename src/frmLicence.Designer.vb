@@ -26,7 +26,7 @@ Partial Class frmLicence
         Me.cmdOK = New System.Windows.Forms.Button
         Me.lblVersion = New System.Windows.Forms.Label
         Me.lblTitle = New System.Windows.Forms.Label
-        Me.lblCopyrigh = New System.Windows.Forms.Label
+        Me.lblCopyright = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtLicence1 = New System.Windows.Forms.TextBox
         Me.lblSP1 = New System.Windows.Forms.Label
@@ -80,15 +80,15 @@ Partial Class frmLicence
         Me.lblTitle.Text = "ファイル分割結合"
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'lblCopyrigh
+        'lblCopyright
         '
-        Me.lblCopyrigh.AutoSize = True
-        Me.lblCopyrigh.Location = New System.Drawing.Point(14, 87)
-        Me.lblCopyrigh.Name = "lblCopyrigh"
-        Me.lblCopyrigh.Size = New System.Drawing.Size(174, 15)
-        Me.lblCopyrigh.TabIndex = 52
-        Me.lblCopyrigh.Text = "Copyright (C) 2002-2009 "
-        Me.lblCopyrigh.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblCopyright.AutoSize = True
+        Me.lblCopyright.Location = New System.Drawing.Point(14, 87)
+        Me.lblCopyright.Name = "lblCopyright"
+        Me.lblCopyright.Size = New System.Drawing.Size(174, 15)
+        Me.lblCopyright.TabIndex = 52
+        Me.lblCopyright.Text = "Copyright (C) 2002-2009 "
+        Me.lblCopyright.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label1
         '
@@ -168,7 +168,7 @@ Partial Class frmLicence
         Me.Controls.Add(Me.lblSP1)
         Me.Controls.Add(Me.txtLicence1)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.lblCopyrigh)
+        Me.Controls.Add(Me.lblCopyright)
         Me.Controls.Add(Me.lblVersion)
         Me.Controls.Add(Me.lblTitle)
         Me.Controls.Add(Me.cmdCancel)
@@ -189,7 +189,7 @@ Partial Class frmLicence
     Friend WithEvents cmdOK As System.Windows.Forms.Button
     Friend WithEvents lblVersion As System.Windows.Forms.Label
     Friend WithEvents lblTitle As System.Windows.Forms.Label
-    Friend WithEvents lblCopyrigh As System.Windows.Forms.Label
+    Friend WithEvents lblCopyright As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtLicence1 As System.Windows.Forms.TextBox
     Friend WithEvents lblSP1 As System.Windows.Forms.Label

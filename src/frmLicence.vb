@@ -5,7 +5,7 @@ Public Class frmLicence
         Me.lblVersion.Text = "Ver." & My.Application.Info.Version.ToString
 
         ' The end year follows the current system date.
-        Me.lblCopyrigh.Text = "Copyright (C) 2002-" & _
+        Me.lblCopyright.Text = "Copyright (C) 2002-" & _
         Format(Now.Date, "yyyy") & " " & _
         "LorroTor"
         Me.txtLicence1.Text = vbNullString

@@ -27,7 +27,7 @@ Partial Class frmVersion
         Me.lblLicence = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
         Me.lblTitle = New System.Windows.Forms.Label
-        Me.lblCopyrigh = New System.Windows.Forms.Label
+        Me.lblCopyright = New System.Windows.Forms.Label
         Me.LinkLabel1 = New System.Windows.Forms.LinkLabel
         Me.cmdEnd = New System.Windows.Forms.Button
         Me.SuspendLayout()
@@ -82,15 +82,15 @@ Partial Class frmVersion
         Me.lblTitle.Text = "ファイル分割結合"
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'lblCopyrigh
+        'lblCopyright
         '
-        Me.lblCopyrigh.AutoSize = True
-        Me.lblCopyrigh.Location = New System.Drawing.Point(13, 95)
-        Me.lblCopyrigh.Name = "lblCopyrigh"
-        Me.lblCopyrigh.Size = New System.Drawing.Size(174, 15)
-        Me.lblCopyrigh.TabIndex = 49
-        Me.lblCopyrigh.Text = "Copyright (C) 2002-2012 "
-        Me.lblCopyrigh.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblCopyright.AutoSize = True
+        Me.lblCopyright.Location = New System.Drawing.Point(13, 95)
+        Me.lblCopyright.Name = "lblCopyright"
+        Me.lblCopyright.Size = New System.Drawing.Size(174, 15)
+        Me.lblCopyright.TabIndex = 49
+        Me.lblCopyright.Text = "Copyright (C) 2002-2012 "
+        Me.lblCopyright.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'LinkLabel1
         '
@@ -125,7 +125,7 @@ Partial Class frmVersion
         Me.Controls.Add(Me.lblLicence)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.lblTitle)
-        Me.Controls.Add(Me.lblCopyrigh)
+        Me.Controls.Add(Me.lblCopyright)
         Me.Controls.Add(Me.cmdEnd)
         Me.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -144,7 +144,7 @@ Partial Class frmVersion
     Friend WithEvents lblLicence As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents lblTitle As System.Windows.Forms.Label
-    Friend WithEvents lblCopyrigh As System.Windows.Forms.Label
+    Friend WithEvents lblCopyright As System.Windows.Forms.Label
     Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
     Friend WithEvents cmdEnd As System.Windows.Forms.Button
 End Class

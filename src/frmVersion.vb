@@ -21,7 +21,7 @@ Public Class frmVersion
         Me.lblVersion.Text = "Ver." & My.Application.Info.Version.ToString
 
         '著作権
-        Me.lblCopyrigh.Text = "Copyright (C) 2002-" & Format(Now.Date, "yyyy")
+        Me.lblCopyright.Text = "Copyright (C) 2002-" & Format(Now.Date, "yyyy")
         ' Only a flag of exactly 1 counts as licensed. Otherwise the label stays empty and
         ' activation stays available.
         If p_intLicenceFlg = 1 Then

@@ -32,7 +32,7 @@ Public Class HelpVersionTests
         Dim seen As New List(Of String)
         Using New DialogDriver(
                 DialogDriver.Act(Of frmVersion)(Sub(v)
-                                                    seen.AddRange({v.lblCopyrigh.Text, v.lblLicence.Text, CStr(v.cmdLicence.Enabled)})
+                                                    seen.AddRange({v.lblCopyright.Text, v.lblLicence.Text, CStr(v.cmdLicence.Enabled)})
                                                     Dim click = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                                     click.Invoke(v.LinkLabel1, {New LinkLabelLinkClickedEventArgs(v.LinkLabel1.Links(0))})
                                                     seen.Add(CStr(v.LinkLabel1.LinkVisited))
