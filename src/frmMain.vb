@@ -406,37 +406,37 @@ labelFileErr:
         toolFileCnt.Text = CStr(m_decFileGCnt) & "file(s) , " & Format(m_decFileGSize, "#,#") & "bytes"
 
         'データ入力
-        If Dir(GetAppPath() & "\DelSplitUnion.ini") <> "" Then
+        If Dir(GetAppPath() & "\" & P_STR_INI_FILE_NAME) <> "" Then
             'INIFILE設定
             Dim strID As Integer = 255
             '分割方法
             strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "SplitMode", "", strInfo, strID, GetAppPath() & "\DelSplitUnion.ini")
+            lngStrRet = GetPrivateProfileString("FILE", "SplitMode", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intSplitMode = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
 
             '1ファイルの容量
             strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "SplitFileSize", "", strInfo, strID, GetAppPath() & "\DelSplitUnion.ini")
+            lngStrRet = GetPrivateProfileString("FILE", "SplitFileSize", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intSplitFileSize = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
 
             '1ファイルの数
             strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "SplitFileCnt", "", strInfo, strID, GetAppPath() & "\DelSplitUnion.ini")
+            lngStrRet = GetPrivateProfileString("FILE", "SplitFileCnt", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intSplitFileCnt = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
 
             '保存場所
             strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "SavePath", "", strInfo, strID, GetAppPath() & "\DelSplitUnion.ini")
+            lngStrRet = GetPrivateProfileString("FILE", "SavePath", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_strSavePath = Strings.Left(strInfo, Len(Trim(strInfo)) - 1)
 
             '有効期限
             strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "ExpirationDate", "", strInfo, strID, GetAppPath() & "\DelSplitUnion.ini")
+            lngStrRet = GetPrivateProfileString("FILE", "ExpirationDate", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intExpirationDate = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
 
             'パスワード
             strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "Password", "", strInfo, strID, GetAppPath() & "\DelSplitUnion.ini")
+            lngStrRet = GetPrivateProfileString("FILE", "Password", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intPasswordFlg = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
         Else
             p_intSplitMode = 0              '分割モード
@@ -694,11 +694,11 @@ labelFileErr:
 
         Dim strHelpPath As String
         strHelpPath = GetAppPath()
-        If Dir(strHelpPath & "\lorrinor.chm") = "" Then
-            MsgBox("ヘルプファイルが見つかりませんでした", MsgBoxStyle.Exclamation, "lorrinor")
+        If Dir(strHelpPath & "\" & P_STR_HELP_FILE_NAME) = "" Then
+            MsgBox("ヘルプファイルが見つかりませんでした", MsgBoxStyle.Exclamation, P_STR_TITLE)
             Exit Sub
         End If
-        HTMLHelp(CInt(Me.Handle), strHelpPath & "\lorrinor.chm", 0, 0)
+        HTMLHelp(CInt(Me.Handle), strHelpPath & "\" & P_STR_HELP_FILE_NAME, HH_DISPLAY_TOPIC, 0)
     End Sub
 
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
@@ -706,18 +706,18 @@ labelFileErr:
         Dim hWnd As Integer
 
         hWnd = GetDesktopWindow()
-        ret = ShellExecute(hWnd, "open", "http://www.filetools.example/shop/", "", "", 5)
+        ret = ShellExecute(hWnd, "open", "http://www.filetools.example/shop/", "", "", SW_SHOW)
 
     End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         Dim strHelpPath As String
         strHelpPath = GetAppPath()
-        If Dir(strHelpPath & "\lorrinor.chm") = "" Then
-            MsgBox("ヘルプファイルが見つかりませんでした", MsgBoxStyle.Exclamation, "lorrinor")
+        If Dir(strHelpPath & "\" & P_STR_HELP_FILE_NAME) = "" Then
+            MsgBox("ヘルプファイルが見つかりませんでした", MsgBoxStyle.Exclamation, P_STR_TITLE)
             Exit Sub
         End If
-        HTMLHelp(CInt(Me.Handle), strHelpPath & "\lorrinor.chm", 0, 0)
+        HTMLHelp(CInt(Me.Handle), strHelpPath & "\" & P_STR_HELP_FILE_NAME, HH_DISPLAY_TOPIC, 0)
     End Sub
 
     '******************************************************************************

@@ -10,7 +10,7 @@ Public Class frmSetting
         Me.txtFilePath.Text = p_strSavePath
 
         '設定ファイルが存在しない場合
-        If Dir(GetAppPath() & "\DelSplitUnion.ini") = Nothing Then
+        If Dir(GetAppPath() & "\" & P_STR_INI_FILE_NAME) = Nothing Then
             ' With no settings file, the desktop folder with a trailing backslash is the default.
             Me.txtFilePath.Text = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\"
         End If

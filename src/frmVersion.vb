@@ -15,7 +15,7 @@ Public Class frmVersion
 
     Private Sub frmVersion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' ヘッダーバー表示
-        Me.lblTitle.Text = "lorrinor"
+        Me.lblTitle.Text = P_STR_TITLE
 
         ' バージョン
         Me.lblVersion.Text = "Ver." & My.Application.Info.Version.ToString
