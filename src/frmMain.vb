@@ -391,7 +391,6 @@ labelFileErr:
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim strInfo As String                   'テンポラリ情報 
-        Dim lngStrRet As String                 '結果 
         Dim dblFileSize As Decimal
         Dim lngFileChk As Integer
         Dim strFileFullName As String           'ファイル名
@@ -408,35 +407,35 @@ labelFileErr:
         'データ入力
         If Dir(GetAppPath() & "\" & P_STR_INI_FILE_NAME) <> "" Then
             'INIFILE設定
-            Dim strID As Integer = 255
+            Dim intInfoSize As Integer = 255
             '分割方法
-            strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "SplitMode", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+            strInfo = StrDup(intInfoSize, " ")
+            GetPrivateProfileString("FILE", "SplitMode", "", strInfo, intInfoSize, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intSplitMode = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
 
             '1ファイルの容量
-            strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "SplitFileSize", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+            strInfo = StrDup(intInfoSize, " ")
+            GetPrivateProfileString("FILE", "SplitFileSize", "", strInfo, intInfoSize, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intSplitFileSize = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
 
             '1ファイルの数
-            strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "SplitFileCnt", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+            strInfo = StrDup(intInfoSize, " ")
+            GetPrivateProfileString("FILE", "SplitFileCnt", "", strInfo, intInfoSize, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intSplitFileCnt = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
 
             '保存場所
-            strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "SavePath", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+            strInfo = StrDup(intInfoSize, " ")
+            GetPrivateProfileString("FILE", "SavePath", "", strInfo, intInfoSize, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_strSavePath = Strings.Left(strInfo, Len(Trim(strInfo)) - 1)
 
             '有効期限
-            strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "ExpirationDate", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+            strInfo = StrDup(intInfoSize, " ")
+            GetPrivateProfileString("FILE", "ExpirationDate", "", strInfo, intInfoSize, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intExpirationDate = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
 
             'パスワード
-            strInfo = StrDup(255, " ")
-            lngStrRet = GetPrivateProfileString("FILE", "Password", "", strInfo, strID, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+            strInfo = StrDup(intInfoSize, " ")
+            GetPrivateProfileString("FILE", "Password", "", strInfo, intInfoSize, GetAppPath() & "\" & P_STR_INI_FILE_NAME)
             p_intPasswordFlg = CInt(Strings.Left(strInfo, Len(Trim(strInfo)) - 1))
         Else
             p_intSplitMode = 0              '分割モード
@@ -702,11 +701,7 @@ labelFileErr:
     End Sub
 
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
-        Dim ret As Long
-        Dim hWnd As Integer
-
-        hWnd = GetDesktopWindow()
-        ret = ShellExecute(hWnd, "open", "http://www.filetools.example/shop/", "", "", SW_SHOW)
+        ShellExecute(GetDesktopWindow(), "open", "http://www.filetools.example/shop/", "", "", SW_SHOW)
 
     End Sub
 

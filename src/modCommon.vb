@@ -130,13 +130,11 @@ Module modCommon
         Return "AAAA/AA/AA"
     End Function
     Public Function GetAppPath() As String
-        Dim path As String = System.IO.Path.GetDirectoryName( _
+        Return System.IO.Path.GetDirectoryName( _
         System.Reflection.Assembly.GetExecutingAssembly().Location)
-        GetAppPath = path
     End Function
     Public Sub WriteFile()
         Dim intFileNo As Integer
-        Dim strRet As String
 
         If Dir(GetAppPath() & "\" & P_STR_INI_FILE_NAME) = "" Then
             intFileNo = FreeFile()
@@ -145,18 +143,18 @@ Module modCommon
         End If
 
         '分割モード
-        strRet = WritePrivateProfileString("FILE", "SplitMode", TextNullConv(p_intSplitMode), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+        WritePrivateProfileString("FILE", "SplitMode", TextNullConv(p_intSplitMode), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
         '分割ファイルサイズ
-        strRet = WritePrivateProfileString("FILE", "SplitFileSize", TextNullConv(p_intSplitFileSize), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+        WritePrivateProfileString("FILE", "SplitFileSize", TextNullConv(p_intSplitFileSize), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
         '分割ファイル数
-        strRet = WritePrivateProfileString("FILE", "SplitFileCnt", TextNullConv(p_intSplitFileCnt), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+        WritePrivateProfileString("FILE", "SplitFileCnt", TextNullConv(p_intSplitFileCnt), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
         '保存ディレクトリ
-        strRet = WritePrivateProfileString("FILE", "SavePath", TextNullConv(p_strSavePath), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+        WritePrivateProfileString("FILE", "SavePath", TextNullConv(p_strSavePath), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
 
         '有効期限
-        strRet = WritePrivateProfileString("FILE", "ExpirationDate", TextNullConv(p_intExpirationDate), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+        WritePrivateProfileString("FILE", "ExpirationDate", TextNullConv(p_intExpirationDate), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
         'パスワードチェック
-        strRet = WritePrivateProfileString("FILE", "Password", TextNullConv(p_intPasswordFlg), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
+        WritePrivateProfileString("FILE", "Password", TextNullConv(p_intPasswordFlg), GetAppPath() & "\" & P_STR_INI_FILE_NAME)
 
     End Sub
 
