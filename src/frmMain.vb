@@ -100,23 +100,23 @@ Err_Renamed:
         Dim Cnt As Integer
 
         Dim strinFileName As String         '開く分割ファイル(元ファイル)
-        Dim subinFileName As String         '開く分割ファイル
-        Dim dblTorokuKey As Decimal         '登録キー
+        Dim strDummy1 As String             'ダミー
+        Dim decSplitFileCnt As Decimal      '分割数
 
-        Dim intKoshinKey As Decimal         '更新キー
+        Dim decFileSize As Decimal          '元ファイルサイズ
         Dim strPassword As String           'パスワード
         Dim intExpFlag As Integer           '有効期限フラグ
         Dim strExp As String                '有効期限
         Dim intPassFlag As Integer          'パスワードフラグ
-        Dim strSaveName As String           '保存時のファイル名
+        Dim strDummy2 As String             'ダミー
         Dim strPasswordChk As String        '検証用パスワード
 
-        Dim strSavePass As String           '保存パス
+        Dim strPartPath As String           '先頭の分割ファイル(.001)のパス
 
         Dim lngResult As Integer            '結果
         Dim strErrDescription As String     'エラー内容
         Dim fFileNumber As Integer          'ファイル番号
-        Dim sSaveName As String             '保存名
+        Dim strSplitTime As String          '分割時刻
 
         If ListView1.Items.Count = 0 Then
             MessageBox.Show("結合出来るファイルがありません", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -140,23 +140,23 @@ Err_Renamed:
 
             FileOpen(fFileNumber, ListView1.Items(Cnt).SubItems(4).Text & "\" & ListView1.Items(Cnt).Text, OpenMode.Input)
             Try
-                strinFileName = DecryptString(LineInput(fFileNumber), "lorrinor")      '元ファイル名
-                sSaveName = DecryptString(LineInput(fFileNumber), "lorrinor")          '保存名
-                subinFileName = DecryptString(LineInput(fFileNumber), "lorrinor")      '分割ファイル名
-                dblTorokuKey = CDec(DecryptString(LineInput(fFileNumber), "lorrinor")) '登録キー
-                intKoshinKey = CDec(DecryptString(LineInput(fFileNumber), "lorrinor")) '更新キー
+                strinFileName = DecryptString(LineInput(fFileNumber), "lorrinor")      '分割日付
+                strSplitTime = DecryptString(LineInput(fFileNumber), "lorrinor")       '分割時刻
+                strDummy1 = DecryptString(LineInput(fFileNumber), "lorrinor")          'ダミー
+                decSplitFileCnt = CDec(DecryptString(LineInput(fFileNumber), "lorrinor")) '分割数
+                decFileSize = CDec(DecryptString(LineInput(fFileNumber), "lorrinor"))     '元ファイルサイズ
                 strPassword = DecryptString(LineInput(fFileNumber), "lorrinor")        'パスワード
                 intExpFlag = CInt(DecryptString(LineInput(fFileNumber), "lorrinor"))   '有効期限フラグ
                 strExp = DecryptString(LineInput(fFileNumber), "lorrinor")             '有効期限
                 intPassFlag = CInt(DecryptString(LineInput(fFileNumber), "lorrinor"))  'パスワードフラグ
-                strSaveName = DecryptString(LineInput(fFileNumber), "lorrinor")        '保存時のファイル名
+                strDummy2 = DecryptString(LineInput(fFileNumber), "lorrinor")          'ダミー
                 strPasswordChk = DecryptString(LineInput(fFileNumber), "lorrinor")     '検証用パスワード
             Finally
                 FileClose(fFileNumber)
             End Try
 
-            strSavePass = Strings.Left(ListView1.Items(Cnt).Text, InStrRev(ListView1.Items(Cnt).Text, ".") - 1)
-            strSavePass = ListView1.Items(Cnt).SubItems(4).Text & "\" & strSavePass & ".001"
+            strPartPath = Strings.Left(ListView1.Items(Cnt).Text, InStrRev(ListView1.Items(Cnt).Text, ".") - 1)
+            strPartPath = ListView1.Items(Cnt).SubItems(4).Text & "\" & strPartPath & ".001"
             '保存用ファイル名作成
             strinFileName = ListView1.Items(Cnt).SubItems(4).Text & "\" & ListView1.Items(Cnt).SubItems(1).Text
             '結合するファイルの実行
@@ -186,11 +186,11 @@ Err_Renamed:
                     File = Nothing
                     Exit Sub
                 End If
-                If CnvSglVol(strSavePass, strinFileName, CInt(dblTorokuKey), strErrDescription) = False Then
+                If CnvSglVol(strPartPath, strinFileName, CInt(decSplitFileCnt), strErrDescription) = False Then
                     lngResult = 1
                 End If
             Else
-                If CnvSglVol(strSavePass, strinFileName, CInt(dblTorokuKey), strErrDescription) = False Then
+                If CnvSglVol(strPartPath, strinFileName, CInt(decSplitFileCnt), strErrDescription) = False Then
                     lngResult = 1
                 End If
             End If
