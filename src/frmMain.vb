@@ -186,11 +186,11 @@ Err_Renamed:
                     File = Nothing
                     Exit Sub
                 End If
-                If CnvSglVol(strPartPath, strinFileName, CInt(decSplitFileCnt), strErrDescription) = False Then
+                If CnvSglVol(strPartPath, strinFileName, decSplitFileCnt, strErrDescription) = False Then
                     lngResult = 1
                 End If
             Else
-                If CnvSglVol(strPartPath, strinFileName, CInt(decSplitFileCnt), strErrDescription) = False Then
+                If CnvSglVol(strPartPath, strinFileName, decSplitFileCnt, strErrDescription) = False Then
                     lngResult = 1
                 End If
             End If
@@ -227,7 +227,7 @@ labelFileErr:
         If ListView1.Items.Count > 0 Then
             If ListView1.SelectedItems.Count > 0 Then
                 'Item (キーが無い場合)
-                frmReName.Init(ListView1.Items(ListView1.SelectedItems(0).Index).SubItems(1).Text)
+                frmReName.Init(ListView1.SelectedItems(0).SubItems(1).Text)
             End If
         End If
     End Sub

@@ -28,7 +28,7 @@ Public Class frmSplit
 
         strWork5 = Nothing
         For i = 1 To 10 '合成する文字数
-            strWork5 = Mid$(strName, Int((len_name - 1 + 1) * Rnd() + 1), 1) & strWork5
+            strWork5 = Mid$(strName, Int(len_name * Rnd() + 1), 1) & strWork5
         Next i
         Return strWork5
     End Function
@@ -286,7 +286,7 @@ Public Class frmSplit
             p_colSUFile(i).FileCnt = lngSplitFileCnt
             p_colSUFile(i).FileSplitSize = lngSplitFileSize
 
-            errflg = CnvMltVol(p_colSUFile(i).FileFullPath, pDir & "\" & CreateFileName & "\" & CreateFileName2 & ".001", Convert.ToInt64(lngSplitFileSize), Msg)
+            errflg = CnvMltVol(p_colSUFile(i).FileFullPath, pDir & "\" & CreateFileName & "\" & CreateFileName2 & ".001", lngSplitFileSize, Msg)
             If errflg = False Then
                 'エラー
                 p_colSUFile(i).Result = 1
