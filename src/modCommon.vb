@@ -307,13 +307,12 @@ Module modCommon
         Loop
         FileClose(outno)
         FileClose(retno)
+        pDialog.Close()
         If Err.Number <> 0 Then
             strErr = Err.Description
-            pDialog.Close()
             Return rtn
         End If
         On Error GoTo 0
-        pDialog.Close()
         rtn = True
         Return rtn
     End Function
@@ -399,14 +398,12 @@ Module modCommon
 
         FileClose(outno)
         FileClose(retno)
+        pDialog.Close()
         If Err.Number <> 0 Then
             strErr = Err.Description
-            pDialog.Close()
             Return rtn
         End If
         On Error GoTo 0
-
-        pDialog.Close()
 
         rtn = True
         Return rtn
