@@ -19,6 +19,11 @@ Public Class ProgressDialog
         Me.Controls.Add(m_pgbProgress)
     End Sub
 
+    'Mono はモーダル画面の表示中に Close() を無視するため、破棄して画面を消す
+    Public Shadows Sub Close()
+        Me.Dispose()
+    End Sub
+
     Public Property Title() As String
         Get
             Return Me.Text
